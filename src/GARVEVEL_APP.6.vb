@@ -182,7 +182,7 @@ Partial Public Class GARVEVEL_APP
                     Cursor.Current = Cursors.Default
                 End If
             End If
-        Else
+        ElseIf (RadioButton_FORMAT_MEMORY.Checked = True) Then
             ' A box with only an OK button returns Ok, so the selection is always moved back.
             If MsgBox("USB NOT CONNECTED", MsgBoxStyle.Exclamation, "MESSAGE") = MsgBoxResult.Ok Then
                 RadioButton1.Checked = True
