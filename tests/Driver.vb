@@ -131,3 +131,16 @@ Friend Class Dialogs
     End Sub
 
 End Class
+
+''' <summary>Runs each action once, after its delay, on the form's thread while the form runs its
+''' own loops (polling, waiting for replies).</summary>
+Friend Class Later
+    Public Shared Sub Run(ByVal seconds As Double, ByVal action As Action)
+        Dim once As New System.Windows.Forms.Timer With {.Interval = CInt(seconds * 1000)}
+        AddHandler once.Tick, Sub()
+                                  once.Dispose()
+                                  action()
+                              End Sub
+        once.Start()
+    End Sub
+End Class

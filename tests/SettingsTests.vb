@@ -1,0 +1,123 @@
+Public Class SettingsTests
+
+    <Fact>
+    Public Sub SettingsModeEnablesTheControlsAndTheFireModeChoosesTheValueBox()
+        WithApp(Flights.Small(),
+                Sub(app, dialogs)
+                    Assert.False(app.Button_READ_SETTINGS.Enabled)
+                    app.RadioButton_SETTINGS.Checked = True
+                    Assert.True(app.Button_APLLY_SETTINGS.Enabled And app.ComboBox_OUT4.Enabled And app.CheckBox_ACC_CAL_270.Enabled)
+                    Assert.Equal("0", app.TextBox_ACC_CAL_180.Text)
+                    For Each mode As Integer In {0, 1, 2, 3, 4, 5, 6}
+                        app.ComboBox_OUT3.SelectedIndex = mode
+                        Assert.Equal({1, 2, 4, 5}.Contains(mode), app.TextBox_OUT3.Enabled)
+                    Next
+                    app.RadioButton1.Checked = True
+                    Assert.False(app.Button_READ_ACC.Enabled Or app.ComboBox_OUT1.Enabled Or app.TextBox_ACC_CAL_90.Enabled)
+                    Assert.Equal("", app.TextBox_ACC_CAL_90.Text)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsAppliedAreReadBack()
+        WithApp(Flights.Small(),
+                Sub(app, dialogs)
+                    app.RadioButton_SETTINGS.Checked = True
+                    Dim modes As Integer() = {2, 0, 4, 6}, onTimes As Integer() = {3, 0, 5, 12}, values As String() = {"300", "", "1500", ""}
+                    Dim combos As ComboBox() = {app.ComboBox_OUT1, app.ComboBox_OUT2, app.ComboBox_OUT3, app.ComboBox_OUT4}
+                    Dim onTimeCombos As ComboBox() = {app.ComboBox_ONTIME_OUT1, app.ComboBox_ONTIME_OUT2, app.ComboBox_ONTIME_OUT3, app.ComboBox_ONTIME_OUT4}
+                    Dim boxes As TextBox() = {app.TextBox_OUT1, app.TextBox_OUT2, app.TextBox_OUT3, app.TextBox_OUT4}
+                    For n As Integer = 0 To 3
+                        combos(n).SelectedIndex = modes(n)
+                        onTimeCombos(n).SelectedIndex = onTimes(n)
+                        boxes(n).Text = values(n)
+                    Next
+                    app.Button_APLLY_SETTINGS.PerformClick()
+                    Assert.Empty(dialogs.Seen)
+                    For n As Integer = 0 To 3
+                        combos(n).SelectedIndex = 1
+                        onTimeCombos(n).SelectedIndex = 1
+                        boxes(n).Text = "7"
+                    Next
+                    app.Button_READ_SETTINGS.PerformClick()
+                    For n As Integer = 0 To 3
+                        Assert.Equal(modes(n), combos(n).SelectedIndex)
+                        Assert.Equal(onTimes(n), onTimeCombos(n).SelectedIndex)
+                        If values(n) <> "" Then Assert.Equal(values(n), boxes(n).Text)
+                    Next
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ApplySettingsChecksTheChoicesBeforeSending()
+        WithApp(Flights.Small(),
+                Sub(app, dialogs)
+                    app.RadioButton_SETTINGS.Checked = True
+                    app.Button_APLLY_SETTINGS.PerformClick()
+                    Assert.Equal({"SELECT OUTPUT1 FIRE MODE"}, dialogs.Seen)
+                    Assert.Empty(LogLines(app, "'S:"))
+                    app.ComboBox_OUT1.SelectedIndex = 1
+                    app.Button_APLLY_SETTINGS.PerformClick()
+                    Assert.Equal("SELECT OUTPUT1 ON TIME", dialogs.Seen.Last())
+                    Assert.Empty(LogLines(app, "'S:"))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationAppliedIsReadBack()
+        WithApp(Flights.Small(),
+                Sub(app, dialogs)
+                    app.RadioButton_SETTINGS.Checked = True
+                    Dim boxes As TextBox() = {app.TextBox_ACC_CAL_0, app.TextBox_ACC_CAL_90, app.TextBox_ACC_CAL_180, app.TextBox_ACC_CAL_270}
+                    Dim values As String() = {"300", "65535", "0", "1234"}
+                    For n As Integer = 0 To 3
+                        boxes(n).Text = values(n)
+                    Next
+                    app.Button_APPLY_ACC.PerformClick()
+                    Assert.Equal({"60", "44", "61", "1", "62", "255", "63", "255"}, LogLines(app, "'S:").Take(8))
+                    For Each box As TextBox In boxes
+                        box.Text = "9"
+                    Next
+                    app.Button_READ_ACC.PerformClick()
+                    Assert.Equal(values, boxes.Select(Function(b) b.Text.TrimEnd(ChrW(0))))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CheckingACalibrationBoxPollsTheDeviceAndStopsTheOtherBox()
+        WithApp(Flights.Small(),
+                Sub(app, dialogs)
+                    app.RadioButton_SETTINGS.Checked = True
+                    Dim polledAt90 As Integer = 0
+                    Later.Run(1.5, Sub()
+                                       Later.Run(1.5, Sub()
+                                                          polledAt90 = LogLines(app, "'S:").Where(Function(l) l = "121").Count()
+                                                          app.CheckBox_ACC_CAL_90.CheckState = CheckState.Unchecked
+                                                      End Sub)
+                                       app.CheckBox_ACC_CAL_90.CheckState = CheckState.Checked
+                                   End Sub)
+                    app.CheckBox_ACC_CAL_0.CheckState = CheckState.Checked
+                    Dim sent As List(Of String) = LogLines(app, "'S:")
+                    Assert.True(sent.Where(Function(l) l = "120").Count() >= 2, "CAL 0 polled")
+                    Assert.True(polledAt90 >= 2, "CAL 90 polled")
+                    Assert.Equal(sent.IndexOf("121") - 1, sent.LastIndexOf("120"))
+                    Assert.False(app.CheckBox_ACC_CAL_0.Checked Or app.CheckBox_ACC_CAL_90.Checked)
+                    Assert.Equal(LogLines(app, "'R:").Last(), app.TextBox_ACC_CAL_90.Text.TrimEnd(ChrW(0)))
+                    Assert.True(app.Button_READ_SETTINGS.Enabled)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationBoxWithoutTheDeviceStaysUnchecked()
+        WithApp(Nothing,
+                Sub(app, dialogs)
+                    app.RadioButton_SETTINGS.Checked = True
+                    For Each box As CheckBox In {app.CheckBox_ACC_CAL_0, app.CheckBox_ACC_CAL_270}
+                        box.CheckState = CheckState.Checked
+                        Assert.False(box.Checked)
+                    Next
+                    Assert.Equal({"USB NOT CONNECTED", "USB NOT CONNECTED"}, dialogs.Seen)
+                End Sub)
+    End Sub
+
+End Class
