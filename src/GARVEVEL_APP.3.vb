@@ -54,7 +54,7 @@ Partial Public Class GARVEVEL_APP
                 read_bt = False
             Else
                 If MsgBox("USB NOT CONNECTED", MsgBoxStyle.Exclamation, "MESSAGE") = MsgBoxResult.Ok Then
-                    CheckBox_ACC_CAL_0.Checked = False
+                    CheckBox_ACC_CAL_270.Checked = False
                 Else
                     'NOTHING
                 End If
