@@ -21,3 +21,4 @@ Friend Module Flights
     End Function
 
 End Module
+
