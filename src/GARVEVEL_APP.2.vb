@@ -267,7 +267,7 @@ Partial Public Class GARVEVEL_APP
                 ' After AppendText ends with NewLine the last element is empty, so the element
                 ' before it is the line just finished. With a single line and no newline the index
                 ' is -1, and the Catch below handles the exception.
-                If temp_string_array(UBound(temp_string_array) - 1) <> "" Then
+                If temp_string_array(UBound(temp_string_array)) = "" And temp_string_array(UBound(temp_string_array) - 1) <> "" Then
                     sw = My.Computer.FileSystem.OpenTextFileWriter(Directory.GetCurrentDirectory & "\temp.log", True)
                     sw.WriteLine(temp_string_array(UBound(temp_string_array) - 1))
                     sw.Close()

@@ -7,7 +7,6 @@ Public Class LogTests
                     app.RadioButton_SETTINGS.Checked = True
                     app.Button_READ_ACC.PerformClick()
                     Dim logged As String() = File.ReadAllLines("temp.log").Skip(1).Select(Function(l) l.TrimEnd(ChrW(0))).ToArray()
-                    Console.WriteLine(String.Join("|", logged))
                     Assert.Equal(app.TextBox_INPUT.Lines.Where(Function(l) l <> "").Select(Function(l) l.TrimEnd(ChrW(0))), logged)
                 End Sub)
     End Sub
