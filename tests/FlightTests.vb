@@ -34,4 +34,65 @@ Public Class FlightTests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub OpenOfAFileWithAShortRecordSaysSoAndKeepsTheRowsReadBeforeIt()
+        WithApp(Nothing,
+                Sub(app, dialogs)
+                    File.WriteAllLines("short.txt", Flights.Saved(Flights.Small()).Concat({"136;3.400;0.0"}))
+                    dialogs.FileNames.Enqueue(Path.GetFullPath("short.txt"))
+                    app.RadioButton_OPEN.Checked = True
+                    Assert.StartsWith("CAN NOT OPEN THE FILE.", dialogs.Seen.Last())
+                    Assert.Empty(app.TextBox_INPUT.Text)
+                    app.Button_PLOT.PerformClick()
+                    Assert.Equal("ALmax=150 m", app.Label_ALmax.Text)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FormatEmptiesTheDeviceMemory()
+        WithApp(Flights.Small(),
+                Sub(app, dialogs)
+                    app.RadioButton_FORMAT_MEMORY.Checked = True
+                    Assert.Equal({"FORMAT MEMORY - ARE YOU SURE", "MEMORY FORMATTED"}, dialogs.Seen)
+                    Assert.Equal({"16"}, LogLines(app, "'S:"))
+                    app.RadioButton_DOWNLOAD_MEMORY.Checked = True
+                    Assert.Equal({"16", "17", "18"}, LogLines(app, "'S:"))
+                    Assert.Equal("255", LogLines(app, "'R:").Last())
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ChartsFollowTheTypedYLimits()
+        WithApp(Nothing,
+                Sub(app, dialogs)
+                    Dim areas = {app.Chart_ALT.ChartAreas("ALT"), app.Chart_PRE.ChartAreas("PRE"), app.Chart_ACC.ChartAreas("ACC"), app.Chart_VEL.ChartAreas("VEL"), app.Chart_TMP.ChartAreas("TMP")}
+                    app.TextBox_Ymax.Text = "100"
+                    app.TextBox_Ymin.Text = "20"
+                    app.TextBox_Ymax.Text = "120"
+                    app.TextBox_Ymin.Text = "150"
+                    Assert.All(areas, Sub(a) Assert.Equal({20.0, 120.0}, {a.AxisY.Minimum, a.AxisY.Maximum}))
+                    Assert.Empty(dialogs.Seen)
+                    app.TextBox_Ymin.Text = "-"
+                    Assert.Single(dialogs.Seen)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClearEmptiesTheLogChartsResultsAndScaling()
+        WithApp(Nothing,
+                Sub(app, dialogs)
+                    File.WriteAllLines("flight.txt", Flights.Saved(Flights.Small()))
+                    dialogs.FileNames.Enqueue(Path.GetFullPath("flight.txt"))
+                    app.RadioButton_OPEN.Checked = True
+                    app.TextBox_Xmax.Text = "129"
+                    app.Button_PLOT.PerformClick()
+                    app.Button_CLEAR.PerformClick()
+                    Assert.Equal("", app.TextBox_INPUT.Text & app.TextBox_Xmax.Text)
+                    Assert.Equal("ALmax=", app.Label_ALmax.Text)
+                    Dim charts = {app.Chart_ALT, app.Chart_PRE, app.Chart_ACC, app.Chart_VEL, app.Chart_TMP}
+                    Assert.All(charts.SelectMany(Function(c) c.Series), Sub(s) Assert.Empty(s.Points))
+                End Sub)
+    End Sub
+
 End Class
+

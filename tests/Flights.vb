@@ -20,5 +20,15 @@ Friend Module Flights
         Return records.ToArray()
     End Function
 
-End Module
 
+    ''' <summary>The flight as SAVE writes it: a comment line, then each record numbered, with its
+    ''' status bytes as bits, most significant first.</summary>
+    Public Function Saved(ByVal records As String()) As String()
+        Dim bits = Function(b As String) String.Join(";", Convert.ToString(CInt(b), 2).PadLeft(8, "0"c).Select(Function(c) c.ToString()))
+        Return {"'VELROTEC UV"}.Concat(records.Select(Function(r, n)
+                                                          Dim f As String() = r.Split(";"c)
+                                                          Return (n + 1) & ";" & String.Join(";", f.Take(5)) & ";" & bits(f(5)) & ";" & bits(f(6))
+                                                      End Function)).ToArray()
+    End Function
+
+End Module
