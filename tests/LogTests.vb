@@ -11,4 +11,18 @@ Public Class LogTests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ScreenshotSavesAJpegOfTheWindowInTheWorkingFolder()
+        WithApp(Nothing,
+                Sub(app, dialogs)
+                    app.Location = Point.Empty
+                    app.Button_Image.PerformClick()
+                    Dim shot As String = Directory.GetFiles(".", "VELROTEC_UV_*.jpg").Single()
+                    Using image As Image = Image.FromFile(shot)
+                        Assert.Equal(app.Size, image.Size)
+                        Assert.Equal(Imaging.ImageFormat.Jpeg, image.RawFormat)
+                    End Using
+                End Sub)
+    End Sub
+
 End Class

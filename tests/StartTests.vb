@@ -12,4 +12,21 @@ Public Class StartTests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TheOpenWindowHoldsTheSingleInstanceMutex()
+        Dim mutexFree = Function() As Boolean
+                            Dim free As Boolean
+                            Dim other As New Threading.Thread(Sub()
+                                                                  Using m As New Threading.Mutex(False, "MyApplicationName")
+                                                                      free = m.WaitOne(0)
+                                                                      If free Then m.ReleaseMutex()
+                                                                  End Using
+                                                              End Sub)
+                            other.Start()
+                            other.Join()
+                            Return free
+                        End Function
+        WithApp(Nothing, Sub(app, dialogs) Assert.False(mutexFree()))
+    End Sub
+
 End Class
