@@ -201,8 +201,9 @@ Partial Public Class GARVEVEL_APP
 
         ' Date parts are not zero-padded, and shots taken within the same second get the same
         ' name. The file goes to the current working directory, which is not necessarily the
-        ' program's folder.
-        bmp.Save(Directory.GetCurrentDirectory & "\VELROTEC_UV_" & System.DateTime.Now.Year & "_" & System.DateTime.Now.Month & "_" & System.DateTime.Now.Day & "_" & System.DateTime.Now.Hour & "_" & System.DateTime.Now.Minute & "_" & System.DateTime.Now.Second & ".jpg", Imaging.ImageFormat.Jpeg)
+        ' program's folder. Path.Combine: the image is written by native code, which takes no
+        ' backslash for a folder separator outside Windows.
+        bmp.Save(Path.Combine(Directory.GetCurrentDirectory, "VELROTEC_UV_" & System.DateTime.Now.Year & "_" & System.DateTime.Now.Month & "_" & System.DateTime.Now.Day & "_" & System.DateTime.Now.Hour & "_" & System.DateTime.Now.Minute & "_" & System.DateTime.Now.Second & ".jpg"), Imaging.ImageFormat.Jpeg)
         Process.Start("explorer.exe", Directory.GetCurrentDirectory)
 
     End Sub
