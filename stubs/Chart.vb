@@ -161,7 +161,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
             g.Clear(Color.White)
             If ChartAreas.Count = 0 Then Return
             Dim area As ChartArea = ChartAreas(0)
-            Dim plot As New Rectangle(60, 15, Math.Max(Width - 120, 10), Math.Max(Height - 45, 10))
+            Dim plot As New Rectangle(60, 25, Math.Max(Width - 120, 10), Math.Max(Height - 55, 10))
             g.DrawRectangle(Pens.Gray, plot)
 
             Dim shown = Series.Where(Function(s) s.ChartArea = area.Name AndAlso s.Points.Count > 0).ToList()
@@ -191,12 +191,13 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
                 g.DrawString(high.ToString("G5"), Font, Brushes.Black, labelX, plot.Top - 6)
                 g.DrawString(low.ToString("G5"), Font, Brushes.Black, labelX, plot.Bottom - 6)
 
-                g.SetClip(plot)
                 For Each s As Series In group
                     Dim pts = s.Points.Select(Function(p, i) New PointF(xOf(i), yOf(p.YValues(0)))).ToArray()
+                    g.SetClip(plot)
                     Using pen As New Pen(Palette(If(secondary, 1, 0)), s.BorderWidth)
                         If pts.Length > 1 Then g.DrawLines(pen, pts)
                     End Using
+                    g.ResetClip()
                     For i As Integer = 0 To pts.Length - 1
                         Dim p As DataPoint = s.Points(i)
                         If String.IsNullOrEmpty(p.Label) Then Continue For
@@ -206,7 +207,6 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
                         End Using
                     Next
                 Next
-                g.ResetClip()
             Next
         End Sub
     End Class

@@ -94,5 +94,21 @@ Public Class FlightTests
                 End Sub)
     End Sub
 
-End Class
+    <Fact>
+    Public Sub PlotAgainWithAnXWindowRedrawsEveryChartOverThatWindow()
+        WithApp(Nothing,
+                Sub(app, dialogs)
+                    File.WriteAllLines("flight.txt", Flights.Saved(Flights.Small()))
+                    dialogs.FileNames.Enqueue(Path.GetFullPath("flight.txt"))
+                    app.RadioButton_OPEN.Checked = True
+                    app.Button_PLOT.PerformClick()
+                    app.TextBox_Xmin.Text = "10"
+                    app.TextBox_Xmax.Text = "100"
+                    app.Button_PLOT.PerformClick()
+                    Assert.Equal("Xsp=10 Xep=100", app.Label_Xsp.Text & " " & app.Label_Xep.Text)
+                    Dim charts = {app.Chart_ALT, app.Chart_PRE, app.Chart_ACC, app.Chart_VEL, app.Chart_TMP}
+                    Assert.All(charts.SelectMany(Function(c) c.Series), Sub(s) Assert.Equal(91, s.Points.Count))
+                End Sub)
+    End Sub
 
+End Class
