@@ -27,6 +27,7 @@ Partial Public Class GARVEVEL_APP
             Chart_ALT.Series("ALT").Points.Clear()
             Chart_VEL.Series("VEL").Points.Clear()
             Chart_TMP.Series("TMP").Points.Clear()
+            Chart_TMP.Series("ALT").Points.Clear()
 
             Chart_ACC.ChartAreas("ACC").AxisX.IntervalAutoMode = True
             Chart_ACC.ChartAreas("ACC").AxisX.MajorGrid.Enabled = True
