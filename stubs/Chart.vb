@@ -41,9 +41,30 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class Axis
+        Friend Owner As Control
         ' NaN: not set, the scale follows the data.
-        Public Property Minimum As Double = Double.NaN
-        Public Property Maximum As Double = Double.NaN
+        Private low As Double = Double.NaN, high As Double = Double.NaN
+
+        Public Property Minimum As Double
+            Get
+                Return low
+            End Get
+            Set(ByVal value As Double)
+                low = value
+                Owner?.Invalidate()
+            End Set
+        End Property
+
+        Public Property Maximum As Double
+            Get
+                Return high
+            End Get
+            Set(ByVal value As Double)
+                high = value
+                Owner?.Invalidate()
+            End Set
+        End Property
+
         Public Property IntervalAutoMode As IntervalAutoMode
         Public ReadOnly Property MajorGrid As New Grid
         Public ReadOnly Property LabelStyle As New LabelStyle
@@ -153,6 +174,9 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             For Each s As Series In Series
                 s.Points.Owner = Me
+            Next
+            For Each a As ChartArea In ChartAreas
+                a.AxisY.Owner = Me
             Next
         End Sub
 
