@@ -76,6 +76,13 @@ Friend Module Driver
         Return condition()
     End Function
 
+    ''' <summary>Opens the lines as a flight file, through OPEN FILE and its dialogs.</summary>
+    Public Sub OpenFile(ByVal app As GARVEVEL_APP, ByVal dialogs As Dialogs, ByVal lines As IEnumerable(Of String))
+        File.WriteAllLines("opened.txt", lines)
+        dialogs.FileNames.Enqueue(Path.GetFullPath("opened.txt"))
+        app.RadioButton_OPEN.Checked = True
+    End Sub
+
     ''' <summary>The log box's lines that start with the prefix ('S: or 'R:), without it and
     ''' without the NUL padding of a report.</summary>
     Public Function LogLines(ByVal app As GARVEVEL_APP, ByVal prefix As String) As List(Of String)

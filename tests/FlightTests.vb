@@ -38,9 +38,7 @@ Public Class FlightTests
     Public Sub OpenOfAFileWithAShortRecordSaysSoAndKeepsTheRowsReadBeforeIt()
         WithApp(Nothing,
                 Sub(app, dialogs)
-                    File.WriteAllLines("short.txt", Flights.Saved(Flights.Small()).Concat({"136;3.400;0.0"}))
-                    dialogs.FileNames.Enqueue(Path.GetFullPath("short.txt"))
-                    app.RadioButton_OPEN.Checked = True
+                    OpenFile(app, dialogs, Flights.Saved(Flights.Small()).Concat({"136;3.400;0.0"}))
                     Assert.StartsWith("CAN NOT OPEN THE FILE.", dialogs.Seen.Last())
                     Assert.Empty(app.TextBox_INPUT.Text)
                     app.Button_PLOT.PerformClick()
@@ -81,9 +79,7 @@ Public Class FlightTests
     Public Sub ClearEmptiesTheLogChartsResultsAndScaling()
         WithApp(Nothing,
                 Sub(app, dialogs)
-                    File.WriteAllLines("flight.txt", Flights.Saved(Flights.Small()))
-                    dialogs.FileNames.Enqueue(Path.GetFullPath("flight.txt"))
-                    app.RadioButton_OPEN.Checked = True
+                    OpenFile(app, dialogs, Flights.Saved(Flights.Small()))
                     app.TextBox_Xmax.Text = "129"
                     app.Button_PLOT.PerformClick()
                     app.Button_CLEAR.PerformClick()
@@ -98,9 +94,7 @@ Public Class FlightTests
     Public Sub PlotAgainWithAnXWindowRedrawsEveryChartOverThatWindow()
         WithApp(Nothing,
                 Sub(app, dialogs)
-                    File.WriteAllLines("flight.txt", Flights.Saved(Flights.Small()))
-                    dialogs.FileNames.Enqueue(Path.GetFullPath("flight.txt"))
-                    app.RadioButton_OPEN.Checked = True
+                    OpenFile(app, dialogs, Flights.Saved(Flights.Small()))
                     app.Button_PLOT.PerformClick()
                     app.TextBox_Xmin.Text = "10"
                     app.TextBox_Xmax.Text = "100"
