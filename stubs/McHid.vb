@@ -17,7 +17,7 @@ Public NotInheritable Class McHid
         ReportArrived
     End Enum
 
-    Public Const FileSetting As String = "VELROTEC_UV_FILE"
+    Private Const FileSetting As String = "VELROTEC_UV_FILE"
     Private Const VendorID As Integer = &H1781
     Private Const ProductID As Integer = &H7EE
     Private Const DeviceHandle As Integer = 1

@@ -88,6 +88,9 @@ Public Class SettingsTests
         WithApp(Flights.Small(),
                 Sub(app, dialogs)
                     app.RadioButton_SETTINGS.Checked = True
+                    ' The boxes are clicked through CheckState: Mono raises CheckStateChanged for a
+                    ' click and for CheckState, not for Checked. Checking a box polls until it is
+                    ' unchecked, so the later steps run from timers.
                     Dim polledAt90 As Integer = 0
                     Later.Run(1.5, Sub()
                                        Later.Run(1.5, Sub()
