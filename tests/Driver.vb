@@ -28,12 +28,12 @@ Friend Module Driver
     End Function
 
     ''' <summary>Runs body against a started GARVEVEL_APP; the flight's lines are the device's
-    ''' file (Nothing: no device). The working folder is new and returned through the form's
-    ''' own temp.log path.</summary>
-    Public Sub WithApp(ByVal flight As String(), ByVal body As Action(Of GARVEVEL_APP, Dialogs))
+    ''' file (Nothing: no device). The working folder is new, with tempLog as its temp.log if given.</summary>
+    Public Sub WithApp(ByVal flight As String(), ByVal body As Action(Of GARVEVEL_APP, Dialogs), Optional ByVal tempLog As String = Nothing)
         Dim folder As String = Path.Combine(Path.GetTempPath(), "garvevel-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Directory.SetCurrentDirectory(folder)
+        If tempLog IsNot Nothing Then File.WriteAllText("temp.log", tempLog)
         Dim deviceFile As String = Path.Combine(folder, "device.txt")
         If flight IsNot Nothing Then File.WriteAllLines(deviceFile, flight)
         Environment.SetEnvironmentVariable("VELROTEC_UV_FILE", deviceFile)

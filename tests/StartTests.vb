@@ -13,6 +13,15 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub StartOffersToClearATempLogOverTwoMegabytes()
+        WithApp(Nothing,
+                Sub(app, dialogs)
+                    Assert.Equal({"LOG FILE IS 3MB, CLEAR LOG FILE?"}, dialogs.Seen)
+                    Assert.Single(File.ReadAllLines("temp.log"))
+                End Sub, New String("x"c, 3 * 1024 * 1024))
+    End Sub
+
+    <Fact>
     Public Sub TheOpenWindowHoldsTheSingleInstanceMutex()
         Dim mutexFree = Function() As Boolean
                             Dim free As Boolean
