@@ -139,15 +139,18 @@ Friend Class Dialogs
 
 End Class
 
-''' <summary>Runs each action once, after its delay, on the form's thread while the form runs its
-''' own loops (polling, waiting for replies).</summary>
+''' <summary>Runs the action once, the given seconds after the condition first holds, on the
+''' form's thread while the form runs its own loops (polling, waiting for replies).</summary>
 Friend Class Later
-    Public Shared Sub Run(ByVal seconds As Double, ByVal action As Action)
-        Dim once As New System.Windows.Forms.Timer With {.Interval = CInt(seconds * 1000)}
-        AddHandler once.Tick, Sub()
-                                  once.Dispose()
-                                  action()
-                              End Sub
-        once.Start()
+    Public Shared Sub Once(ByVal condition As Func(Of Boolean), ByVal action As Action, Optional ByVal seconds As Double = 0)
+        Dim due As DateTime = DateTime.MaxValue
+        Dim ticker As New System.Windows.Forms.Timer With {.Interval = 20}
+        AddHandler ticker.Tick, Sub()
+                                    If due = DateTime.MaxValue AndAlso condition() Then due = DateTime.Now.AddSeconds(seconds)
+                                    If DateTime.Now < due Then Return
+                                    ticker.Dispose()
+                                    action()
+                                End Sub
+        ticker.Start()
     End Sub
 End Class

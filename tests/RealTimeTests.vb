@@ -7,14 +7,7 @@ Public Class RealTimeTests
                     app.RadioButton_REAL_TIME.Checked = True
                     app.CheckBox_ACC_LIVE.Checked = True
                     app.CheckBox_ALT_LIVE.Checked = True
-                    Dim stopper As New System.Windows.Forms.Timer With {.Interval = 20}
-                    AddHandler stopper.Tick, Sub()
-                                                 If LogLines(app, "'R:").Count = 5 Then
-                                                     stopper.Dispose()
-                                                     app.Button_RUN.PerformClick()
-                                                 End If
-                                             End Sub
-                    stopper.Start()
+                    Later.Once(Function() LogLines(app, "'R:").Count = 5, Sub() app.Button_RUN.PerformClick())
                     app.Button_RUN.PerformClick()
 
                     Assert.Equal({"133", "130", "132", "130", "132"}, LogLines(app, "'S:"))

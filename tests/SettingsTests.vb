@@ -90,20 +90,13 @@ Public Class SettingsTests
                     app.RadioButton_SETTINGS.Checked = True
                     ' The boxes are clicked through CheckState: Mono raises CheckStateChanged for a
                     ' click and for CheckState, not for Checked. Checking a box polls until it is
-                    ' unchecked, so the later steps run from timers.
-                    Dim polledAt90 As Integer = 0
-                    Later.Run(1.5, Sub()
-                                       Later.Run(1.5, Sub()
-                                                          polledAt90 = LogLines(app, "'S:").Where(Function(l) l = "121").Count()
-                                                          app.CheckBox_ACC_CAL_90.CheckState = CheckState.Unchecked
-                                                      End Sub)
-                                       app.CheckBox_ACC_CAL_90.CheckState = CheckState.Checked
-                                   End Sub)
+                    ' unchecked, so the later steps run from timers, in the pause after a reply.
+                    Dim replies = Function() LogLines(app, "'R:").Count
+                    Later.Once(Function() replies() = 2, Sub() app.CheckBox_ACC_CAL_90.CheckState = CheckState.Checked, 0.2)
+                    Later.Once(Function() replies() = 4, Sub() app.CheckBox_ACC_CAL_90.CheckState = CheckState.Unchecked, 0.2)
                     app.CheckBox_ACC_CAL_0.CheckState = CheckState.Checked
                     Dim sent As List(Of String) = LogLines(app, "'S:")
-                    Assert.True(sent.Where(Function(l) l = "120").Count() >= 2, "CAL 0 polled")
-                    Assert.True(polledAt90 >= 2, "CAL 90 polled")
-                    Assert.Equal(sent.IndexOf("121") - 1, sent.LastIndexOf("120"))
+                    Assert.Equal({"120", "120", "121", "121"}, sent)
                     Assert.False(app.CheckBox_ACC_CAL_0.Checked Or app.CheckBox_ACC_CAL_90.Checked)
                     Assert.Equal(LogLines(app, "'R:").Last(), app.TextBox_ACC_CAL_90.Text.TrimEnd(ChrW(0)))
                     Assert.True(app.Button_READ_SETTINGS.Enabled)
