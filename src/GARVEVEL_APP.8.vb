@@ -390,10 +390,11 @@ Partial Public Class GARVEVEL_APP
         Try
             'After Smoothing
 
+            dt_vel.Clear()
             dt_vel.Rows.Add((dt_alt.Rows(0)(0)), 0)
 
             ' Builds one raw speed row per dt_alt row, in the same order, so dt_vel row i pairs
-            ' with dt_alt row i when dt_vel starts empty. The reads up to row 5 need at least six
+            ' with dt_alt row i. The reads up to row 5 need at least six
             ' rows. Speed is the change between two consecutive moving averages of altitude,
             ' divided by 0.025 sec and taken as an absolute value, so descent speeds are positive
             ' too.

@@ -102,6 +102,11 @@ Public Class FlightTests
                     Assert.Equal("Xsp=10 Xep=100", app.Label_Xsp.Text & " " & app.Label_Xep.Text)
                     Dim charts = {app.Chart_ALT, app.Chart_PRE, app.Chart_ACC, app.Chart_VEL, app.Chart_TMP}
                     Assert.All(charts.SelectMany(Function(c) c.Series), Sub(s) Assert.Equal(91, s.Points.Count))
+                    Dim speeds = Function() {app.Label_Vmde.Text, app.Label_ALvma.Text, app.Label_Tvmax.Text}
+                    Dim plottedAgain As String() = speeds()
+                    OpenFile(app, dialogs, Flights.Saved(Flights.Small()))
+                    app.Button_PLOT.PerformClick()
+                    Assert.Equal(speeds(), plottedAgain)
                 End Sub)
     End Sub
 
