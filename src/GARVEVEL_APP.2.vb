@@ -582,10 +582,12 @@ Partial Public Class GARVEVEL_APP
                 CheckBox_ACC_CAL_90.Checked = False
                 CheckBox_ACC_CAL_180.Checked = False
                 CheckBox_ACC_CAL_270.Checked = False
-                ' Settings read and apply stay disabled while polling, so no other command shares
-                ' the single reply flag. The Else branch below re-enables them.
+                ' Settings and calibration read and apply stay disabled while polling, so no other
+                ' command shares the single reply flag. The Else branch below re-enables them.
                 Button_READ_SETTINGS.Enabled = False
                 Button_APLLY_SETTINGS.Enabled = False
+                Button_READ_ACC.Enabled = False
+                Button_APPLY_ACC.Enabled = False
 
                 read_bt = True
                 DataReceived = False
@@ -598,12 +600,13 @@ Partial Public Class GARVEVEL_APP
                     TextBox_INPUT.AppendText("'S: 120" + System.Environment.NewLine)
                     hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
-                    While Not DataReceived
+                    While Not DataReceived And CheckBox_ACC_CAL_0.Checked
                         Application.DoEvents()
                     End While
-                    TextBox_ACC_CAL_0.Text = line
+                    If DataReceived Then TextBox_ACC_CAL_0.Text = line
                     DataReceived = False
 
+                    ' The wait also ends when the box is unchecked, so a lost reply cannot hold it.
                     ' Five hundred 1 ms sleeps with DoEvents poll at most about twice a second.
                     ' They keep the form responsive so the box can be unchecked.
                     For i = 0 To 499
@@ -626,6 +629,8 @@ Partial Public Class GARVEVEL_APP
             TextBox_ACC_CAL_0.Enabled = False
             Button_READ_SETTINGS.Enabled = True
             Button_APLLY_SETTINGS.Enabled = True
+            Button_READ_ACC.Enabled = True
+            Button_APPLY_ACC.Enabled = True
         End If
 
     End Sub
@@ -641,6 +646,8 @@ Partial Public Class GARVEVEL_APP
                 CheckBox_ACC_CAL_270.Checked = False
                 Button_READ_SETTINGS.Enabled = False
                 Button_APLLY_SETTINGS.Enabled = False
+                Button_READ_ACC.Enabled = False
+                Button_APPLY_ACC.Enabled = False
 
                 read_bt = True
                 DataReceived = False
@@ -651,10 +658,10 @@ Partial Public Class GARVEVEL_APP
                     TextBox_INPUT.AppendText("'S: 121" + System.Environment.NewLine)
                     hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
-                    While Not DataReceived
+                    While Not DataReceived And CheckBox_ACC_CAL_90.Checked
                         Application.DoEvents()
                     End While
-                    TextBox_ACC_CAL_90.Text = line
+                    If DataReceived Then TextBox_ACC_CAL_90.Text = line
                     DataReceived = False
 
                     For i = 0 To 499
@@ -674,6 +681,8 @@ Partial Public Class GARVEVEL_APP
             TextBox_ACC_CAL_90.Enabled = False
             Button_READ_SETTINGS.Enabled = True
             Button_APLLY_SETTINGS.Enabled = True
+            Button_READ_ACC.Enabled = True
+            Button_APPLY_ACC.Enabled = True
         End If
 
     End Sub
@@ -688,6 +697,8 @@ Partial Public Class GARVEVEL_APP
                 CheckBox_ACC_CAL_90.Checked = False
                 Button_READ_SETTINGS.Enabled = False
                 Button_APLLY_SETTINGS.Enabled = False
+                Button_READ_ACC.Enabled = False
+                Button_APPLY_ACC.Enabled = False
 
                 read_bt = True
                 DataReceived = False
@@ -698,10 +709,10 @@ Partial Public Class GARVEVEL_APP
                     TextBox_INPUT.AppendText("'S: 122" + System.Environment.NewLine)
                     hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
-                    While Not DataReceived
+                    While Not DataReceived And CheckBox_ACC_CAL_180.Checked
                         Application.DoEvents()
                     End While
-                    TextBox_ACC_CAL_180.Text = line
+                    If DataReceived Then TextBox_ACC_CAL_180.Text = line
                     DataReceived = False
 
                     For i = 0 To 499
@@ -720,6 +731,8 @@ Partial Public Class GARVEVEL_APP
             TextBox_ACC_CAL_180.Enabled = False
             Button_READ_SETTINGS.Enabled = True
             Button_APLLY_SETTINGS.Enabled = True
+            Button_READ_ACC.Enabled = True
+            Button_APPLY_ACC.Enabled = True
         End If
 
     End Sub

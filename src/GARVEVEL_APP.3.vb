@@ -18,9 +18,12 @@ Partial Public Class GARVEVEL_APP
                 CheckBox_ACC_CAL_0.Checked = False
                 'READ CAL_270 TRESHOLD
                 Button_READ_SETTINGS.Enabled = False
-                ' Disabled during polling so a settings read cannot send its requests in between
-                ' and consume replies that share DataReceived and line with this loop.
+                ' Disabled during polling, with the calibration read and apply, so neither can send
+                ' its requests in between and consume replies that share DataReceived and line with
+                ' this loop.
                 Button_APLLY_SETTINGS.Enabled = False
+                Button_READ_ACC.Enabled = False
+                Button_APPLY_ACC.Enabled = False
                 read_bt = True
                 DataReceived = False
                 ' The only way out of this loop is the box being unchecked. DoEvents below lets
@@ -33,12 +36,12 @@ Partial Public Class GARVEVEL_APP
                     ' matched against the reply in the log.
                     TextBox_INPUT.AppendText("'S: 123" & vbCrLf) 'to compare with receipt
                     HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                    ' This wait ends only when DataReceived becomes True; the reply is then taken
-                    ' from line.
-                    While (Not DataReceived)
+                    ' This wait ends when DataReceived becomes True, and the reply is then taken
+                    ' from line, or when the box is unchecked, so a lost reply cannot hold it.
+                    While (Not DataReceived) And CheckBox_ACC_CAL_270.Checked = True
                         Application.DoEvents()
                     End While
-                    TextBox_ACC_CAL_270.Text = line
+                    If DataReceived Then TextBox_ACC_CAL_270.Text = line
                     ' Cleared before the next request, otherwise the next wait would end at once
                     ' and show the same reply again.
                     DataReceived = False
@@ -65,6 +68,8 @@ Partial Public Class GARVEVEL_APP
             TextBox_ACC_CAL_270.Enabled = False
             Button_READ_SETTINGS.Enabled = True
             Button_APLLY_SETTINGS.Enabled = True
+            Button_READ_ACC.Enabled = True
+            Button_APPLY_ACC.Enabled = True
             'NOTHING
         End If
     End Sub

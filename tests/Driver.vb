@@ -83,6 +83,33 @@ Friend Module Driver
         app.RadioButton_OPEN.Checked = True
     End Sub
 
+    ''' <summary>From now on the device's replies stay in the USB interface and do not reach the
+    ''' form, as when they are lost.</summary>
+    Public Sub LoseReplies()
+        hidSetReadNotify(hidGetHandle(&H1781, &H7EE), False)
+    End Sub
+
+    ''' <summary>Runs the job, which returns only once its wait for a reply has ended: True when it
+    ''' did so by itself; False when it still waited the given seconds after the condition first
+    ''' held, and a reply (with the device plugged in again) had to end the wait.</summary>
+    Public Function EndsByItself(ByVal app As GARVEVEL_APP, ByVal job As Action, ByVal condition As Func(Of Boolean), Optional ByVal seconds As Double = 3) As Boolean
+        Dim ended As Boolean, rescued As Boolean
+        Later.Once(condition, Sub()
+                                  If ended Then Return
+                                  rescued = True
+                                  Dim deviceFile As String = Environment.GetEnvironmentVariable("VELROTEC_UV_FILE")
+                                  If File.Exists(deviceFile & ".away") Then File.Move(deviceFile & ".away", deviceFile)
+                                  Pump(Function() hidGetHandle(&H1781, &H7EE) <> 0)
+                                  hidSetReadNotify(hidGetHandle(&H1781, &H7EE), True)
+                                  Dim report(64) As Byte
+                                  report(1) = 1
+                                  hidWriteEx(&H1781, &H7EE, report(0))
+                              End Sub, seconds)
+        job()
+        ended = True
+        Return Not rescued
+    End Function
+
     ''' <summary>The log box's lines that start with the prefix ('S: or 'R:), without it and
     ''' without the NUL padding of a report.</summary>
     Public Function LogLines(ByVal app As GARVEVEL_APP, ByVal prefix As String) As List(Of String)

@@ -92,14 +92,32 @@ Public Class SettingsTests
                     ' click and for CheckState, not for Checked. Checking a box polls until it is
                     ' unchecked, so the later steps run from timers, in the pause after a reply.
                     Dim replies = Function() LogLines(app, "'R:").Count
-                    Later.Once(Function() replies() = 2, Sub() app.CheckBox_ACC_CAL_90.CheckState = CheckState.Checked, 0.2)
+                    Dim calibrationButtonsWhilePolling As Boolean = True
+                    Later.Once(Function() replies() = 2, Sub()
+                                                             calibrationButtonsWhilePolling = app.Button_READ_ACC.Enabled Or app.Button_APPLY_ACC.Enabled
+                                                             app.CheckBox_ACC_CAL_90.CheckState = CheckState.Checked
+                                                         End Sub, 0.2)
                     Later.Once(Function() replies() = 4, Sub() app.CheckBox_ACC_CAL_90.CheckState = CheckState.Unchecked, 0.2)
                     app.CheckBox_ACC_CAL_0.CheckState = CheckState.Checked
                     Dim sent As List(Of String) = LogLines(app, "'S:")
                     Assert.Equal({"120", "120", "121", "121"}, sent)
                     Assert.False(app.CheckBox_ACC_CAL_0.Checked Or app.CheckBox_ACC_CAL_90.Checked)
                     Assert.Equal(LogLines(app, "'R:").Last(), app.TextBox_ACC_CAL_90.Text.TrimEnd(ChrW(0)))
-                    Assert.True(app.Button_READ_SETTINGS.Enabled)
+                    Assert.False(calibrationButtonsWhilePolling)
+                    Assert.True(app.Button_READ_SETTINGS.Enabled And app.Button_READ_ACC.Enabled)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UncheckingACalibrationBoxEndsItsWaitForALostReply()
+        WithApp(Flights.Small(),
+                Sub(app, dialogs)
+                    app.RadioButton_SETTINGS.Checked = True
+                    Dim sent = Function() LogLines(app, "'S:").Count
+                    Later.Once(Function() sent() = 1, AddressOf LoseReplies, 0.2)
+                    Later.Once(Function() sent() = 2, Sub() app.CheckBox_ACC_CAL_0.CheckState = CheckState.Unchecked, 0.2)
+                    Assert.True(EndsByItself(app, Sub() app.CheckBox_ACC_CAL_0.CheckState = CheckState.Checked, Function() sent() = 2))
+                    Assert.Equal(LogLines(app, "'R:").Single(), app.TextBox_ACC_CAL_0.Text.TrimEnd(ChrW(0)))
                 End Sub)
     End Sub
 
