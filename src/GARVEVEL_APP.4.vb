@@ -3,8 +3,8 @@ Partial Public Class GARVEVEL_APP
 
     ''' <summary>
     ''' Checks the choices for all four outputs, then sends the 16 settings bytes and logs each sent
-    ''' value to TextBox_INPUT. Fire mode and on-time are checked for every output before the first
-    ''' write. The value boxes are checked only partway through sending.
+    ''' value to TextBox_INPUT. Fire mode, on-time and the enabled value boxes are checked for every
+    ''' output before the first write.
     ''' </summary>
     Private Sub Button_APLLY_SETTINGS_Click(sender As System.Object, e As System.EventArgs) Handles Button_APLLY_SETTINGS.Click
 
@@ -285,6 +285,16 @@ Partial Public Class GARVEVEL_APP
             End If
         End If
 
+        ' Each enabled value box must hold a whole number from 0 to 65535 before the first write, so
+        ' a missing or wrong value sends nothing.
+        Dim valueBoxes As TextBox() = {TextBox_OUT1, TextBox_OUT2, TextBox_OUT3, TextBox_OUT4}
+        For n As Integer = 0 To 3
+            If valueBoxes(n).Enabled = True And Not UInt16.TryParse(valueBoxes(n).Text, Nothing) Then
+                MsgBox("ENTER OUTPUT" & (n + 1) & " FIRE MODE VALUE", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "MESSAGE")
+                Exit Sub
+            End If
+        Next
+
         ' ---------------------ARM SYSTEM---------------------
         ' ---------------------------------------------------
         '             REPORT MODE (byte 0-15)
@@ -316,10 +326,9 @@ Partial Public Class GARVEVEL_APP
 
                 ' store to global variables
                 temp_uint = CType(TextBox_OUT1.Text, UInt32)
-                ' The CType above throws for text that is not numeric or is outside UInt32 range,
-                ' and nothing here catches it. Only the low 16 bits are sent, low byte first on a
-                ' little-endian host. For example, 1000 (0x03E8) gives byte1 = 232 and byte2 = 3.
-                ' 70000 arrives as 4464, because the bits above 16 are dropped.
+                ' The check before the first write keeps the value within 0 to 65535, so the low 16
+                ' bits carry all of it, low byte first on a little-endian host. For example, 1000
+                ' (0x03E8) gives byte1 = 232 and byte2 = 3.
                 bytes = BitConverter.GetBytes(temp_uint)
                 PRIMARY_BYTE1 = bytes(0)
                 PRIMARY_BYTE2 = bytes(1)
@@ -346,8 +355,7 @@ Partial Public Class GARVEVEL_APP
                 System.Threading.Thread.Sleep(7)
 
             Else
-                ' Byte0 and its tag were already written before this check. Returning here leaves
-                ' bytes 1-15 unsent in this pass.
+                ' Not reached: the check before the first write already stops on an empty box.
                 If MsgBox("ENTER OUTPUT1 FIRE MODE VALUE", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "MESSAGE") = MsgBoxResult.Ok Then
 
                     Exit Sub
@@ -413,8 +421,7 @@ Partial Public Class GARVEVEL_APP
                 HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
                 System.Threading.Thread.Sleep(7)
             Else
-                ' Bytes 0-4 were already written before this check. Returning here leaves bytes
-                ' 5-15 unsent in this pass.
+                ' Not reached: the check before the first write already stops on an empty box.
                 If MsgBox("ENTER OUTPUT2 FIRE MODE VALUE", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "MESSAGE") = MsgBoxResult.Ok Then
 
                     Exit Sub
@@ -454,7 +461,7 @@ Partial Public Class GARVEVEL_APP
 
                 ' store to global variables
                 temp_uint = CType(TextBox_OUT3.Text, UInt32)
-                ' Same low-16-bit split as bytes 1-2, so values above 65535 lose their upper bits.
+                ' Same low-16-bit split as bytes 1-2.
                 bytes = BitConverter.GetBytes(temp_uint)
                 THIRD_BYTE1 = bytes(0)
                 THIRD_BYTE2 = bytes(1)
@@ -480,8 +487,7 @@ Partial Public Class GARVEVEL_APP
                 HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
                 System.Threading.Thread.Sleep(7)
             Else
-                ' Bytes 0-8 were already written before this check. Returning here leaves bytes
-                ' 9-15 unsent in this pass.
+                ' Not reached: the check before the first write already stops on an empty box.
                 If MsgBox("ENTER OUTPUT3 FIRE MODE VALUE", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "MESSAGE") = MsgBoxResult.Ok Then
 
                     Exit Sub
@@ -521,7 +527,7 @@ Partial Public Class GARVEVEL_APP
 
                 ' store to global variables
                 temp_uint = CType(TextBox_OUT4.Text, UInt32)
-                ' Same low-16-bit split as bytes 1-2, so values above 65535 lose their upper bits.
+                ' Same low-16-bit split as bytes 1-2.
                 bytes = BitConverter.GetBytes(temp_uint)
                 FOURTH_BYTE1 = bytes(0)
                 FOURTH_BYTE2 = bytes(1)
@@ -547,8 +553,7 @@ Partial Public Class GARVEVEL_APP
                 HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
                 System.Threading.Thread.Sleep(7)
             Else
-                ' Bytes 0-12 were already written before this check. Returning here leaves bytes
-                ' 13-15 unsent in this pass.
+                ' Not reached: the check before the first write already stops on an empty box.
                 If MsgBox("ENTER OUTPUT4 FIRE MODE VALUE", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "MESSAGE") = MsgBoxResult.Ok Then
 
                     Exit Sub

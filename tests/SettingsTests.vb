@@ -60,6 +60,19 @@ Public Class SettingsTests
                     app.Button_APLLY_SETTINGS.PerformClick()
                     Assert.Equal("SELECT OUTPUT1 ON TIME", dialogs.Seen.Last())
                     Assert.Empty(LogLines(app, "'S:"))
+                    ' A value box with letters, or one left empty, stops the pass before anything is sent.
+                    app.ComboBox_ONTIME_OUT1.SelectedIndex = 1
+                    app.ComboBox_OUT2.SelectedIndex = 0
+                    app.ComboBox_OUT3.SelectedIndex = 0
+                    app.ComboBox_OUT4.SelectedIndex = 2
+                    app.ComboBox_ONTIME_OUT4.SelectedIndex = 1
+                    app.TextBox_OUT1.Text = "abc"
+                    app.Button_APLLY_SETTINGS.PerformClick()
+                    Assert.Equal("ENTER OUTPUT1 FIRE MODE VALUE", dialogs.Seen.Last())
+                    app.TextBox_OUT1.Text = "300"
+                    app.Button_APLLY_SETTINGS.PerformClick()
+                    Assert.Equal("ENTER OUTPUT4 FIRE MODE VALUE", dialogs.Seen.Last())
+                    Assert.Empty(LogLines(app, "'S:"))
                 End Sub)
     End Sub
 
