@@ -17,15 +17,17 @@ Partial Public Class GARVEVEL_APP
         Try
             ' These are sentinels. Any reading within ±1,000,000 passes both the >= max and the <=
             ' min tests, so the first sample sets min and max to the same value. These lines run
-            ' on every click, including the one that stops a run.
-            acc_min = 1000000
-            alt_min = 1000000
-            pre_min = 1000000
-            tmp_min = 1000000
-            acc_max = -1000000
-            alt_max = -1000000
-            pre_max = -1000000
-            tmp_max = -1000000
+            ' on the click that starts a run; the one that stops it keeps the recorded extremes.
+            If Button_RUN.Text = "RUN" Then
+                acc_min = 1000000
+                alt_min = 1000000
+                pre_min = 1000000
+                tmp_min = 1000000
+                acc_max = -1000000
+                alt_max = -1000000
+                pre_max = -1000000
+                tmp_max = -1000000
+            End If
 
 
             ' The green back colour of Button_VELROTEC_M serves as the connection flag. Any other
@@ -95,16 +97,17 @@ Partial Public Class GARVEVEL_APP
                     BufferOut(1) = 133 'S:133
                     TextBox_INPUT.AppendText("'S: " + BufferOut(1).ToString() + vbCrLf)
                     hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                    ' This wait has no timeout. It ends only when DataReceived turns True, and
-                    ' line is then read as the reply. DoEvents keeps the form responsive during
-                    ' the wait, including a STOP click.
-                    While DataReceived = False
+                    ' This wait has no timeout. It ends when DataReceived turns True, and line is
+                    ' then read as the reply, or when STOP or unplugging sets the caption back to
+                    ' RUN, so a lost reply cannot hold it. DoEvents keeps the form responsive
+                    ' during the wait, including a STOP click.
+                    While DataReceived = False And Button_RUN.Text = "STOP"
                         Application.DoEvents()
                     End While
                     ' The reply to command 133 goes into the altitude label. Double.Parse throws
                     ' on a non-numeric reply, which ends the run through the Catch below with a
                     ' message box.
-                    CheckBox_ALT_LIVE.Text = "ALTITUDE (m) Pb=" + Double.Parse(line).ToString()
+                    If DataReceived Then CheckBox_ALT_LIVE.Text = "ALTITUDE (m) Pb=" + Double.Parse(line).ToString()
                     ' Cleared after each reply so the next wait blocks until a fresh reply
                     ' arrives. That keeps each reply paired with the command just sent.
                     DataReceived = False
@@ -117,9 +120,10 @@ Partial Public Class GARVEVEL_APP
                             BufferOut(1) = 130 'S:130 ACC
                             TextBox_INPUT.AppendText("'S: " + BufferOut(1).ToString() + vbCrLf)
                             hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                            While DataReceived = False
+                            While DataReceived = False And Button_RUN.Text = "STOP"
                                 Application.DoEvents()
                             End While
+                            If Not DataReceived Then Exit While
                             TextBox_LIVE_ACC.Text = line
                             DataReceived = False
 
@@ -160,9 +164,10 @@ Partial Public Class GARVEVEL_APP
                             BufferOut(1) = 131 'S:131 PRE
                             TextBox_INPUT.AppendText("'S: " + BufferOut(1).ToString() + vbCrLf)
                             hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                            While DataReceived = False
+                            While DataReceived = False And Button_RUN.Text = "STOP"
                                 Application.DoEvents()
                             End While
+                            If Not DataReceived Then Exit While
                             TextBox_LIVE_PRE.Text = line
                             DataReceived = False
 
@@ -193,9 +198,10 @@ Partial Public Class GARVEVEL_APP
                             BufferOut(1) = 132 'S:132 ALT
                             TextBox_INPUT.AppendText("'S: " + BufferOut(1).ToString() + vbCrLf)
                             hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                            While DataReceived = False
+                            While DataReceived = False And Button_RUN.Text = "STOP"
                                 Application.DoEvents()
                             End While
+                            If Not DataReceived Then Exit While
 
                             TextBox_LIVE_ALT.Text = line
                             DataReceived = False
@@ -227,9 +233,10 @@ Partial Public Class GARVEVEL_APP
                             BufferOut(1) = 134 'S:134 TMP
                             TextBox_INPUT.AppendText("'S: " + BufferOut(1).ToString() + vbCrLf)
                             hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                            While DataReceived = False
+                            While DataReceived = False And Button_RUN.Text = "STOP"
                                 Application.DoEvents()
                             End While
+                            If Not DataReceived Then Exit While
                             TextBox_LIVE_TMP.Text = line
                             DataReceived = False
 
@@ -283,6 +290,8 @@ Partial Public Class GARVEVEL_APP
                 End If
             End If
         Catch ex As Exception
+            Button_RUN.Text = "RUN"
+            read_bt = False
             MsgBox(ex.Message)
         End Try
     End Sub

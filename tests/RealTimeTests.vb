@@ -32,4 +32,19 @@ Public Class RealTimeTests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub StopEndsARunThatWaitsForALostReply()
+        WithApp(Flights.Small(),
+                Sub(app, dialogs)
+                    app.RadioButton_REAL_TIME.Checked = True
+                    app.CheckBox_ALT_LIVE.Checked = True
+                    Dim sent = Function() LogLines(app, "'S:").Count
+                    Later.Once(Function() sent() = 2, AddressOf LoseReplies, 0.2)
+                    Later.Once(Function() sent() = 3, Sub() app.Button_RUN.PerformClick(), 0.2)
+                    Assert.True(EndsByItself(app, Sub() app.Button_RUN.PerformClick(), Function() sent() = 3))
+                    Assert.Equal("RUN", app.Button_RUN.Text)
+                    Assert.Single(app.Chart_ALT.Series("ALT").Points)
+                End Sub)
+    End Sub
+
 End Class
