@@ -128,6 +128,12 @@ Partial Public Class GARVEVEL_APP
         If (Button_VELROTEC_M.BackColor = Color.Green) Then
             ' Each of the 16 reads writes a code, waits for DataReceived, takes line, then clears
             ' the flag before the next write so a reply is never taken twice.
+            ' The other settings and calibration requests stay disabled until the read ends, so
+            ' none can start in between and take its replies.
+            Dim requestControls As Control() = {Button_READ_SETTINGS, Button_APLLY_SETTINGS, Button_READ_ACC, Button_APPLY_ACC, CheckBox_ACC_CAL_0, CheckBox_ACC_CAL_90, CheckBox_ACC_CAL_180, CheckBox_ACC_CAL_270}
+            For Each requestControl As Control In requestControls
+                requestControl.Enabled = False
+            Next
             read_bt = True
             DataReceived = False
             ' Codes 30 to 33 read output 1, 34 to 37 output 2, 50 to 53 output 3 and 54 to 57
@@ -510,6 +516,10 @@ Partial Public Class GARVEVEL_APP
                 ComboBox_ONTIME_OUT4.SelectedIndex = 12 '0000 MS
             End If
             '========================================================================
+            ' Enabled again only while the settings mode is still on.
+            For Each requestControl As Control In requestControls
+                requestControl.Enabled = RadioButton_SETTINGS.Checked
+            Next
             read_bt = False
         Else
             If MsgBox("USB NOT CONNECTED", MsgBoxStyle.Exclamation, "MESSAGE") = MsgBoxResult.Ok Then

@@ -39,7 +39,12 @@ Public Class SettingsTests
                         onTimeCombos(n).SelectedIndex = 1
                         boxes(n).Text = "7"
                     Next
+                    Dim requests As Control() = {app.Button_READ_SETTINGS, app.Button_APLLY_SETTINGS, app.Button_READ_ACC, app.CheckBox_ACC_CAL_0}
+                    Dim enabledWhileReading As Boolean
+                    AddHandler app.TextBox_INPUT.TextChanged, Sub() enabledWhileReading = enabledWhileReading Or requests.Any(Function(c) c.Enabled)
                     app.Button_READ_SETTINGS.PerformClick()
+                    Assert.False(enabledWhileReading)
+                    Assert.True(requests.All(Function(c) c.Enabled))
                     For n As Integer = 0 To 3
                         Assert.Equal(modes(n), combos(n).SelectedIndex)
                         Assert.Equal(onTimes(n), onTimeCombos(n).SelectedIndex)
