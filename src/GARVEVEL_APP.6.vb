@@ -164,12 +164,14 @@ Partial Public Class GARVEVEL_APP
                     TextBox_INPUT.AppendText("'S: 16" & vbCrLf)
                     'CALL dll
                     HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                    ' Waits on the UI thread until DataReceived turns True. DoEvents keeps the
-                    ' form painting and lets other handlers run meanwhile. There is no timeout, so
-                    ' a missing reply keeps this loop spinning.
-                    While Not DataReceived
+                    ' Waits on the UI thread until DataReceived turns True, or until the device is
+                    ' unplugged (the status button leaves green), so a missing reply cannot hold it
+                    ' for good. DoEvents keeps the form painting and lets other handlers run
+                    ' meanwhile. Without the acknowledgement, MEMORY FORMATTED is not shown.
+                    While Not DataReceived And Button_VELROTEC_M.BackColor = Color.Green
                         Application.DoEvents()
                     End While
+                    If Not DataReceived Then read_bt = False : Exit Sub
                     DataReceived = False
 
                     read_bt = False
@@ -226,7 +228,7 @@ Partial Public Class GARVEVEL_APP
                         TextBox_INPUT.AppendText("'S: 17" & vbCrLf)
                         'CALL dll
                         HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                        While Not DataReceived
+                        While Not DataReceived And Button_VELROTEC_M.BackColor = Color.Green
                             Application.DoEvents()
                         End While
                         DataReceived = False
@@ -234,38 +236,37 @@ Partial Public Class GARVEVEL_APP
                         ' read loop starts.
                         Thread.Sleep(100)
                         d = 0
-                        ' Command 18 is sent exactly 16379 times unless stopped early. d only
-                        ' holds whole numbers, which a Double stores exactly, so the <> test is
-                        ' reached.
-                        While d <> 16379
+                        ' Command 18 is sent exactly 16379 times unless stopped early, by the
+                        ' last record or by unplugging. d only holds whole numbers, which a Double
+                        ' stores exactly, so the <> test is reached.
+                        While d <> 16379 And Button_VELROTEC_M.BackColor = Color.Green
                             BufferOut(0) = 0
                             BufferOut(1) = &H12
                             TextBox_INPUT.AppendText("'S: 18" & vbCrLf)
                             'CALL dll
                             HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
 
-                            While Not DataReceived
+                            While Not DataReceived And Button_VELROTEC_M.BackColor = Color.Green
                                 Application.DoEvents()
                             End While
                             DataReceived = False
                             d = d + 1
 
-                            ' After each reply, a line starting with "255" ends the download at
-                            ' once. This exits before command 1 is sent and leaves read_bt True.
+                            ' After each reply, a line starting with "255" (no record left) ends
+                            ' the reads.
                             If (Microsoft.VisualBasic.Left(line, 3) = "255") Then
-                                Exit Sub
+                                Exit While
                             End If
 
                         End While
 
-                        ' Command 1 is sent only when all 16379 reads finish without a "255"
-                        ' reply.
+                        ' Command 1 closes the download, after the last record or a full memory.
                         BufferOut(0) = 0
                         BufferOut(1) = &H1
                         TextBox_INPUT.AppendText("'S: 1" & vbCrLf)
                         'CALL dll
                         HIDDLLInterface.hidWriteEx(VendorID1, ProductID1, BufferOut(0))
-                        While Not DataReceived
+                        While Not DataReceived And Button_VELROTEC_M.BackColor = Color.Green
                             Application.DoEvents()
                         End While
                         DataReceived = False

@@ -40,6 +40,10 @@ Friend Module Driver
         Dim failure As ExceptionDispatchInfo = Nothing
         Using finished As New ManualResetEventSlim
             work.Add(Sub()
+                         ' The last window's fonts are finalized here, while this thread waits:
+                         ' libgdiplus frees them unsafely beside this thread's font work (Mono aborts).
+                         GC.Collect()
+                         GC.WaitForPendingFinalizers()
                          Dim app As New GARVEVEL_APP
                          Dim answers As New Dialogs
                          Try

@@ -8,7 +8,8 @@ Public Class FlightTests
                     app.RadioButton_DOWNLOAD_MEMORY.Checked = True
                     Dim replies As List(Of String) = LogLines(app, "'R:")
                     Assert.Equal(flight.Select(Function(r, n) "D;" & (n + 1) & ";" & r), replies.Where(Function(r) r.StartsWith("D;")))
-                    Assert.Equal("255", replies.Last())
+                    Assert.Equal({"255", "1"}, replies.Skip(replies.Count - 2))
+                    Assert.Equal("1", LogLines(app, "'S:").Last())
 
                     dialogs.FileNames.Enqueue(Path.GetFullPath("flight.txt"))
                     app.RadioButton_SAVE.Checked = True
@@ -54,8 +55,20 @@ Public Class FlightTests
                     Assert.Equal({"FORMAT MEMORY - ARE YOU SURE", "MEMORY FORMATTED"}, dialogs.Seen)
                     Assert.Equal({"16"}, LogLines(app, "'S:"))
                     app.RadioButton_DOWNLOAD_MEMORY.Checked = True
-                    Assert.Equal({"16", "17", "18"}, LogLines(app, "'S:"))
-                    Assert.Equal("255", LogLines(app, "'R:").Last())
+                    Assert.Equal({"16", "17", "18", "1"}, LogLines(app, "'S:"))
+                    Assert.Equal({"16", "17", "255", "1"}, LogLines(app, "'R:"))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FormatUnpluggedBeforeTheDeviceAnswersEndsWithoutSayingFormatted()
+        WithApp(Flights.Small(),
+                Sub(app, dialogs)
+                    LoseReplies()
+                    Dim deviceFile As String = Environment.GetEnvironmentVariable("VELROTEC_UV_FILE")
+                    Later.Once(Function() LogLines(app, "'S:").Count = 1, Sub() File.Move(deviceFile, deviceFile & ".away"), 0.2)
+                    Assert.True(EndsByItself(app, Sub() app.RadioButton_FORMAT_MEMORY.Checked = True, Function() app.Button_VELROTEC_M.BackColor = Color.Brown))
+                    Assert.Equal({"FORMAT MEMORY - ARE YOU SURE"}, dialogs.Seen)
                 End Sub)
     End Sub
 
