@@ -189,12 +189,12 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
     Public Sub OnRead(ByVal pHandle1 As Integer)
-        ' PortDataReceived runs even when hidRead fails. It then decodes whatever TempBuffer still
-        ' holds from the previous report and still sets DataReceived.
+        ' PortDataReceived runs only when hidRead got a report, so a failed read is not taken for a
+        ' reply.
         If hidRead(pHandle1, BufferIn(0)) = True Then
             PassBuffer()
+            PortDataReceived()
         End If
-        PortDataReceived()
     End Sub
 
     ''' <summary>

@@ -200,12 +200,14 @@ Partial Public Class GARVEVEL_APP
         Dim bmp As New Bitmap(Me.Width, Me.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim gr As Graphics = Graphics.FromImage(bmp)
         gr.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, Me.Size, CopyPixelOperation.SourceCopy)
+        gr.Dispose()
 
         ' Date parts are not zero-padded, and shots taken within the same second get the same
         ' name. The file goes to the current working directory, which is not necessarily the
         ' program's folder. Path.Combine: the image is written by native code, which takes no
         ' backslash for a folder separator outside Windows.
         bmp.Save(Path.Combine(Directory.GetCurrentDirectory, "VELROTEC_UV_" & System.DateTime.Now.Year & "_" & System.DateTime.Now.Month & "_" & System.DateTime.Now.Day & "_" & System.DateTime.Now.Hour & "_" & System.DateTime.Now.Minute & "_" & System.DateTime.Now.Second & ".jpg"), Imaging.ImageFormat.Jpeg)
+        bmp.Dispose()
         Process.Start("explorer.exe", Directory.GetCurrentDirectory)
 
     End Sub
@@ -462,11 +464,13 @@ Partial Public Class GARVEVEL_APP
                 saveFileDialog1.InitialDirectory = Directory.GetCurrentDirectory
                 saveFileDialog1.Filter = "TXT Files (*.txt*)|*.txt"
 
-                ' Cancelling this dialog writes nothing, yet the FILE SAVED box below still
-                ' appears.
+                ' Cancelling this dialog writes nothing and shows no FILE SAVED box.
                 If saveFileDialog1.ShowDialog() = DialogResult.OK Then
                     ' Passing False for append overwrites an existing file.
                     My.Computer.FileSystem.WriteAllText(saveFileDialog1.FileName, SaveString, False)
+                Else
+                    RadioButton1.Checked = True
+                    Exit Sub
                 End If
 
                 If MsgBox("FILE SAVED", MsgBoxStyle.Exclamation, "MESSAGE") = MsgBoxResult.Ok Then

@@ -36,6 +36,8 @@ Partial Public Class GARVEVEL_APP
             OpenFileDialog1.InitialDirectory = Directory.GetCurrentDirectory
             OpenFileDialog1.Filter = "TXT Files (*.txt*)|*.txt"
 
+            ' Declared before the Try, so that the Catch can close a file left open by an error.
+            Dim objReader As System.IO.StreamReader = Nothing
             Try
                 If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
@@ -46,7 +48,7 @@ Partial Public Class GARVEVEL_APP
                     lineCounter = 0
 
                     OpenString = ""
-                    Dim objReader As New System.IO.StreamReader(OpenFileDialog1.FileName)
+                    objReader = New System.IO.StreamReader(OpenFileDialog1.FileName)
                     ' The seed starts with ' so the first pass only reads the first line.
                     line = "''''"
 
@@ -89,6 +91,8 @@ Partial Public Class GARVEVEL_APP
                     TextBox_INPUT.AppendText(OpenString)
                 End If
             Catch ex As Exception
+                If objReader IsNot Nothing Then objReader.Close()
+                TextBox_Progress.Visible = False
                 MsgBox("CAN NOT OPEN THE FILE." & vbNewLine & vbNewLine & vbNewLine & ex.Message, MsgBoxStyle.OkOnly, "ERROR")
             End Try
 

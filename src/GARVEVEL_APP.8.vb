@@ -178,10 +178,12 @@ Partial Public Class GARVEVEL_APP
             alt_min = 1000000
             pre_min = 1000000
             vel_min = 1000000
+            tmp_min = 1000000
             acc_max = -1000000
             alt_max = -1000000
             pre_max = -1000000
             vel_max = -1000000
+            tmp_max = -1000000
 
             ' Event indices use 0 as "not found". The marker blocks at the end skip 0, so an event
             ' on the first plotted point is never marked.
@@ -512,8 +514,8 @@ Partial Public Class GARVEVEL_APP
             ' range.
             dt_vel.Rows(start_alt + 0)(10) = 0
             dt_vel.Rows(start_alt + 1)(10) = ((dt_vel.Rows(start_alt + 0)(10)) + (dt_vel.Rows(start_alt + 2)(10))) / 2
-            dt_vel.Rows(end_alt - 1)(10) = ((dt_vel.Rows(end_alt - 0)(10)) + (dt_vel.Rows(end_alt - 2)(10))) / 2
             dt_vel.Rows(end_alt - 0)(10) = 0
+            dt_vel.Rows(end_alt - 1)(10) = ((dt_vel.Rows(end_alt - 0)(10)) + (dt_vel.Rows(end_alt - 2)(10))) / 2
 
             ' The velocity, pressure and acceleration windows equal the altitude window. The
             ' marker blocks use one point index for all four charts, so the windows must stay the
@@ -711,7 +713,7 @@ Partial Public Class GARVEVEL_APP
             For i = start_acc To (burnout_position)
                 a1 = a1 + Double.Parse(dt_acc.Rows(i)(1))
             Next
-            a2 = Math.Round(a1 / (burnout_position - start_acc), 2)
+            a2 = Math.Round(a1 / (burnout_position - start_acc + 1), 2)
 
 
             Label_Gavg.Text = "Gavg=" & (a2.ToString) & " g"
