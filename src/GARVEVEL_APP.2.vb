@@ -391,6 +391,10 @@ Partial Public Class GARVEVEL_APP
     ''' </summary>
     Private Sub Button_READ_ACC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_READ_ACC.Click
         If (Button_VELROTEC_M.BackColor = Drawing.Color.Green) Then
+            ' As in the settings read, the other requests stay disabled until the read ends.
+            For Each requestControl As Control In SettingsRequestControls()
+                requestControl.Enabled = False
+            Next
             read_bt = True
             DataReceived = False
             ' Byte 0 is always sent as 0 and byte 1 carries the command. The array is passed by
@@ -438,6 +442,9 @@ Partial Public Class GARVEVEL_APP
             TextBox_ACC_CAL_270.Text = line
             DataReceived = False
             Threading.Thread.Sleep(7)
+            For Each requestControl As Control In SettingsRequestControls()
+                requestControl.Enabled = RadioButton_SETTINGS.Checked
+            Next
             read_bt = False
         Else
             If (MsgBox("USB NOT CONNECTED", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE") = MsgBoxResult.Ok) Then
@@ -451,12 +458,20 @@ Partial Public Class GARVEVEL_APP
 
         If (Button_VELROTEC_M.BackColor = Drawing.Color.Green) Then
 
-            ' The text converts implicitly under the en-US culture set in Load. Empty or
-            ' non-numeric text throws here, before anything is sent.
+            ' Each box must hold a whole number from 0 to 65535 before the first write, so a
+            ' missing or wrong value sends nothing.
+            For Each calibrationBox As TextBox In {TextBox_ACC_CAL_0, TextBox_ACC_CAL_90, TextBox_ACC_CAL_180, TextBox_ACC_CAL_270}
+                If Not UInt16.TryParse(calibrationBox.Text, Nothing) Then
+                    MsgBox("ENTER ACCELEROMETER CALIBRATION VALUES", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "MESSAGE")
+                    Exit Sub
+                End If
+            Next
+
+            ' The text converts implicitly under the en-US culture set in Load.
             ACC_CAL_0 = TextBox_ACC_CAL_0.Text    'READ/WRITE_ACC_CAL_0(60::61)=> accel calibr
             ' Only bytes(0) and bytes(1) are sent. On little-endian Windows these are the low and
-            ' high bytes, so an integer 300 goes out as 44 then 1, and any higher bytes are
-            ' dropped.
+            ' high bytes, so an integer 300 goes out as 44 then 1; the check above keeps the higher
+            ' bytes 0.
             bytes = BitConverter.GetBytes(ACC_CAL_0)
             BufferOut(0) = 0
             ' Each value is written as four single-byte reports in this order: LSB address, LSB,

@@ -124,14 +124,21 @@ Partial Public Class GARVEVEL_APP
         End If
     End Sub
 
+    ''' <summary>
+    ''' The settings and calibration requests, kept disabled while a settings or calibration read
+    ''' waits for its replies.
+    ''' </summary>
+    Private Function SettingsRequestControls() As Control()
+        Return {Button_READ_SETTINGS, Button_APLLY_SETTINGS, Button_READ_ACC, Button_APPLY_ACC, CheckBox_ACC_CAL_0, CheckBox_ACC_CAL_90, CheckBox_ACC_CAL_180, CheckBox_ACC_CAL_270}
+    End Function
+
     Private Sub Button_READ_SETTINGS_Click(sender As Object, e As EventArgs) Handles Button_READ_SETTINGS.Click
         If (Button_VELROTEC_M.BackColor = Color.Green) Then
             ' Each of the 16 reads writes a code, waits for DataReceived, takes line, then clears
             ' the flag before the next write so a reply is never taken twice.
             ' The other settings and calibration requests stay disabled until the read ends, so
             ' none can start in between and take its replies.
-            Dim requestControls As Control() = {Button_READ_SETTINGS, Button_APLLY_SETTINGS, Button_READ_ACC, Button_APPLY_ACC, CheckBox_ACC_CAL_0, CheckBox_ACC_CAL_90, CheckBox_ACC_CAL_180, CheckBox_ACC_CAL_270}
-            For Each requestControl As Control In requestControls
+            For Each requestControl As Control In SettingsRequestControls()
                 requestControl.Enabled = False
             Next
             read_bt = True
@@ -517,7 +524,7 @@ Partial Public Class GARVEVEL_APP
             End If
             '========================================================================
             ' Enabled again only while the settings mode is still on.
-            For Each requestControl As Control In requestControls
+            For Each requestControl As Control In SettingsRequestControls()
                 requestControl.Enabled = RadioButton_SETTINGS.Checked
             Next
             read_bt = False

@@ -96,8 +96,17 @@ Public Class SettingsTests
                     For Each box As TextBox In boxes
                         box.Text = "9"
                     Next
+                    Dim enabledWhileReading As Boolean
+                    AddHandler app.TextBox_INPUT.TextChanged, Sub() enabledWhileReading = enabledWhileReading Or app.Button_READ_ACC.Enabled
                     app.Button_READ_ACC.PerformClick()
+                    Assert.False(enabledWhileReading)
                     Assert.Equal(values, boxes.Select(Function(b) b.Text.TrimEnd(ChrW(0))))
+                    ' Letters in a box stop the apply before anything is sent.
+                    Dim sent As Integer = LogLines(app, "'S:").Count
+                    app.TextBox_ACC_CAL_90.Text = "abc"
+                    app.Button_APPLY_ACC.PerformClick()
+                    Assert.Equal(sent, LogLines(app, "'S:").Count)
+                    Assert.Equal({"ENTER ACCELEROMETER CALIBRATION VALUES"}, dialogs.Seen)
                 End Sub)
     End Sub
 
