@@ -392,9 +392,7 @@ Partial Public Class GARVEVEL_APP
     Private Sub Button_READ_ACC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_READ_ACC.Click
         If (Button_VELROTEC_M.BackColor = Drawing.Color.Green) Then
             ' As in the settings read, the other requests stay disabled until the read ends.
-            For Each requestControl As Control In SettingsRequestControls()
-                requestControl.Enabled = False
-            Next
+            EnableSettingsRequests(False)
             read_bt = True
             DataReceived = False
             ' Byte 0 is always sent as 0 and byte 1 carries the command. The array is passed by
@@ -442,9 +440,7 @@ Partial Public Class GARVEVEL_APP
             TextBox_ACC_CAL_270.Text = line
             DataReceived = False
             Threading.Thread.Sleep(7)
-            For Each requestControl As Control In SettingsRequestControls()
-                requestControl.Enabled = RadioButton_SETTINGS.Checked
-            Next
+            EnableSettingsRequests(RadioButton_SETTINGS.Checked)
             read_bt = False
         Else
             If (MsgBox("USB NOT CONNECTED", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MESSAGE") = MsgBoxResult.Ok) Then

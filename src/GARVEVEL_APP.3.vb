@@ -125,12 +125,14 @@ Partial Public Class GARVEVEL_APP
     End Sub
 
     ''' <summary>
-    ''' The settings and calibration requests, kept disabled while a settings or calibration read
-    ''' waits for its replies.
+    ''' Enables or disables the settings and calibration requests, which stay disabled while a
+    ''' settings or calibration read waits for its replies.
     ''' </summary>
-    Private Function SettingsRequestControls() As Control()
-        Return {Button_READ_SETTINGS, Button_APLLY_SETTINGS, Button_READ_ACC, Button_APPLY_ACC, CheckBox_ACC_CAL_0, CheckBox_ACC_CAL_90, CheckBox_ACC_CAL_180, CheckBox_ACC_CAL_270}
-    End Function
+    Private Sub EnableSettingsRequests(ByVal enabled As Boolean)
+        For Each requestControl As Control In {Button_READ_SETTINGS, Button_APLLY_SETTINGS, Button_READ_ACC, Button_APPLY_ACC, CheckBox_ACC_CAL_0, CheckBox_ACC_CAL_90, CheckBox_ACC_CAL_180, CheckBox_ACC_CAL_270}
+            requestControl.Enabled = enabled
+        Next
+    End Sub
 
     Private Sub Button_READ_SETTINGS_Click(sender As Object, e As EventArgs) Handles Button_READ_SETTINGS.Click
         If (Button_VELROTEC_M.BackColor = Color.Green) Then
@@ -138,9 +140,7 @@ Partial Public Class GARVEVEL_APP
             ' the flag before the next write so a reply is never taken twice.
             ' The other settings and calibration requests stay disabled until the read ends, so
             ' none can start in between and take its replies.
-            For Each requestControl As Control In SettingsRequestControls()
-                requestControl.Enabled = False
-            Next
+            EnableSettingsRequests(False)
             read_bt = True
             DataReceived = False
             ' Codes 30 to 33 read output 1, 34 to 37 output 2, 50 to 53 output 3 and 54 to 57
@@ -524,9 +524,7 @@ Partial Public Class GARVEVEL_APP
             End If
             '========================================================================
             ' Enabled again only while the settings mode is still on.
-            For Each requestControl As Control In SettingsRequestControls()
-                requestControl.Enabled = RadioButton_SETTINGS.Checked
-            Next
+            EnableSettingsRequests(RadioButton_SETTINGS.Checked)
             read_bt = False
         Else
             If MsgBox("USB NOT CONNECTED", MsgBoxStyle.Exclamation, "MESSAGE") = MsgBoxResult.Ok Then
