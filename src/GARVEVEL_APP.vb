@@ -34,10 +34,6 @@ Partial Public Class GARVEVEL_APP
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents Label_ALfro As System.Windows.Forms.Label
-    Friend WithEvents Label_ALfto As System.Windows.Forms.Label
-    Friend WithEvents TextBox_Progress As System.Windows.Forms.TextBox
-
     Private Const VendorID1 As Integer = &H1781
     Private Const ProductID1 As Integer = &H7EE
     Private pHandle1 As Integer
