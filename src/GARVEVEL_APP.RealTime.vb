@@ -46,9 +46,9 @@ Partial Public Class GARVEVEL_APP
                     ' The same axis, cursor and scrollbar setup is repeated for PRE, ALT and TMP.
                     ' The chart area and series names here must match the ones used in the polling
                     ' loop.
-                    Chart_ACC.ChartAreas("ACC").AxisX.IntervalAutoMode = CType(-1, IntervalAutoMode)
+                    Chart_ACC.ChartAreas("ACC").AxisX.IntervalAutoMode = True
                     Chart_ACC.ChartAreas("ACC").AxisX.MajorGrid.Enabled = True
-                    Chart_ACC.ChartAreas("ACC").AxisY.IntervalAutoMode = CType(-1, IntervalAutoMode)
+                    Chart_ACC.ChartAreas("ACC").AxisY.IntervalAutoMode = True
                     Chart_ACC.ChartAreas("ACC").AxisY.MajorGrid.Enabled = True
                     Chart_ACC.ChartAreas("ACC").AxisY.LabelStyle.Enabled = True
                     Chart_ACC.ChartAreas("ACC").CursorX.IsUserEnabled = True
@@ -57,9 +57,9 @@ Partial Public Class GARVEVEL_APP
                     Chart_ACC.ChartAreas("ACC").AxisX.ScrollBar.ButtonStyle = ScrollBarButtonStyles.All
 
                     dt_pre.Clear()
-                    Chart_PRE.ChartAreas("PRE").AxisX.IntervalAutoMode = CType(-1, IntervalAutoMode)
+                    Chart_PRE.ChartAreas("PRE").AxisX.IntervalAutoMode = True
                     Chart_PRE.ChartAreas("PRE").AxisX.MajorGrid.Enabled = True
-                    Chart_PRE.ChartAreas("PRE").AxisY.IntervalAutoMode = CType(-1, IntervalAutoMode)
+                    Chart_PRE.ChartAreas("PRE").AxisY.IntervalAutoMode = True
                     Chart_PRE.ChartAreas("PRE").AxisY.MajorGrid.Enabled = True
                     Chart_PRE.ChartAreas("PRE").AxisY.LabelStyle.Enabled = True
                     Chart_PRE.ChartAreas("PRE").CursorX.IsUserEnabled = True
@@ -68,9 +68,9 @@ Partial Public Class GARVEVEL_APP
                     Chart_PRE.ChartAreas("PRE").AxisX.ScrollBar.ButtonStyle = ScrollBarButtonStyles.All
 
                     dt_alt.Clear()
-                    Chart_ALT.ChartAreas("ALT").AxisX.IntervalAutoMode = CType(-1, IntervalAutoMode)
+                    Chart_ALT.ChartAreas("ALT").AxisX.IntervalAutoMode = True
                     Chart_ALT.ChartAreas("ALT").AxisX.MajorGrid.Enabled = True
-                    Chart_ALT.ChartAreas("ALT").AxisY.IntervalAutoMode = CType(-1, IntervalAutoMode)
+                    Chart_ALT.ChartAreas("ALT").AxisY.IntervalAutoMode = True
                     Chart_ALT.ChartAreas("ALT").AxisY.MajorGrid.Enabled = True
                     Chart_ALT.ChartAreas("ALT").AxisY.LabelStyle.Enabled = True
                     Chart_ALT.ChartAreas("ALT").CursorX.IsUserEnabled = True
@@ -79,9 +79,9 @@ Partial Public Class GARVEVEL_APP
                     Chart_ALT.ChartAreas("ALT").AxisX.ScrollBar.ButtonStyle = ScrollBarButtonStyles.All
 
                     dt_tmp.Clear()
-                    Chart_TMP.ChartAreas("TMP").AxisX.IntervalAutoMode = CType(-1, IntervalAutoMode)
+                    Chart_TMP.ChartAreas("TMP").AxisX.IntervalAutoMode = True
                     Chart_TMP.ChartAreas("TMP").AxisX.MajorGrid.Enabled = True
-                    Chart_TMP.ChartAreas("TMP").AxisY.IntervalAutoMode = CType(-1, IntervalAutoMode)
+                    Chart_TMP.ChartAreas("TMP").AxisY.IntervalAutoMode = True
                     Chart_TMP.ChartAreas("TMP").AxisY.MajorGrid.Enabled = True
                     Chart_TMP.ChartAreas("TMP").AxisY.LabelStyle.Enabled = True
                     Chart_TMP.ChartAreas("TMP").CursorX.IsUserEnabled = True
