@@ -225,8 +225,7 @@ Partial Public Class GARVEVEL_APP
             ' copies each finished line to temp.log.
             TextBox_INPUT.AppendText("'R: " + line)
             TextBox_INPUT.AppendText(System.Environment.NewLine)
-            ' Setting this releases the DoEvents wait loops in the ACC read and checkbox handlers.
-            ' Nothing else in this file ends them.
+            ' Setting this releases the DoEvents loops that wait for a reply.
             DataReceived = True
         End If
 

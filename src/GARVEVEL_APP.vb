@@ -118,10 +118,10 @@ Partial Public Class GARVEVEL_APP
     Dim end_pre As Integer
     Dim start_vel As Integer
     Dim end_vel As Integer
-    Dim ffo As Integer 'first finalized odd point
-    Dim fso As Integer 'first sampled odd point
-    Dim fto As Integer 'first total odd point
-    Dim fro As Integer 'first raw odd point
+    Dim ffo As Integer 'point where FIRE1 first fired
+    Dim fso As Integer 'point where FIRE2 first fired
+    Dim fto As Integer 'point where FIRE3 first fired
+    Dim fro As Integer 'point where FIRE4 first fired
     Dim max_altitude As Double
     Dim max_altitude_position As Integer
     Dim max_velocity_asc As Double
