@@ -48,6 +48,10 @@ Friend Module Driver
                          Dim answers As New Dialogs
                          Try
                              app.Show()
+                             ' Load has connected this window to the USB interface, which held the
+                             ' last one until now: that one's fonts are finalized here too.
+                             GC.Collect()
+                             GC.WaitForPendingFinalizers()
                              If flight IsNot Nothing Then
                                  Assert.True(Pump(Function() app.Button_VELROTEC_M.BackColor = Color.Green), "device not connected")
                              Else
