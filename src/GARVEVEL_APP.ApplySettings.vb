@@ -325,7 +325,7 @@ Partial Public Class GARVEVEL_APP
             If TextBox_OUT1.Text <> "" Then
 
                 ' store to global variables
-                temp_uint = CType(TextBox_OUT1.Text, UInt32)
+                temp_uint = TextBox_OUT1.Text
                 ' The check before the first write keeps the value within 0 to 65535, so the low 16
                 ' bits carry all of it, low byte first on a little-endian host. For example, 1000
                 ' (0x03E8) gives byte1 = 232 and byte2 = 3.
@@ -394,7 +394,7 @@ Partial Public Class GARVEVEL_APP
             If TextBox_OUT2.Text <> "" Then
 
                 ' store to global variables
-                temp_uint = CType(TextBox_OUT2.Text, UInt32)
+                temp_uint = TextBox_OUT2.Text
                 ' Same low-16-bit split as bytes 1-2. 1000 gives byte5 = 232 and byte6 = 3.
                 bytes = BitConverter.GetBytes(temp_uint)
                 SECONDARY_BYTE1 = bytes(0)
@@ -460,7 +460,7 @@ Partial Public Class GARVEVEL_APP
             If TextBox_OUT3.Text <> "" Then
 
                 ' store to global variables
-                temp_uint = CType(TextBox_OUT3.Text, UInt32)
+                temp_uint = TextBox_OUT3.Text
                 ' Same low-16-bit split as bytes 1-2.
                 bytes = BitConverter.GetBytes(temp_uint)
                 THIRD_BYTE1 = bytes(0)
@@ -526,7 +526,7 @@ Partial Public Class GARVEVEL_APP
             If TextBox_OUT4.Text <> "" Then
 
                 ' store to global variables
-                temp_uint = CType(TextBox_OUT4.Text, UInt32)
+                temp_uint = TextBox_OUT4.Text
                 ' Same low-16-bit split as bytes 1-2.
                 bytes = BitConverter.GetBytes(temp_uint)
                 FOURTH_BYTE1 = bytes(0)
