@@ -40,8 +40,9 @@ Friend Module Driver
         Dim failure As ExceptionDispatchInfo = Nothing
         Using finished As New ManualResetEventSlim
             work.Add(Sub()
-                         ' The last window's fonts are finalized here, while this thread waits:
-                         ' libgdiplus frees them unsafely beside this thread's font work (Mono aborts).
+                         ' What the last test left (its dialogs) is finalized here, while this thread
+                         ' waits: libgdiplus frees fonts unsafely beside this thread's font work (Mono
+                         ' aborts). The last window itself is still held by the USB interface.
                          GC.Collect()
                          GC.WaitForPendingFinalizers()
                          Dim app As New GARVEVEL_APP
